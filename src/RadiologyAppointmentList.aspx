@@ -16,6 +16,7 @@
     <link href="../css/basic.css" type="text/css" rel="stylesheet" media="screen" />
     <link href="../CSS/bluestyle.css" type="text/css" rel="Stylesheet" />
     <link href="../CSS/StyleForms.css" rel="stylesheet" type="text/css" />
+    <script type="text/javascript" src="RadiologyAppointmentList.js"></script>
 </head>
 <body>
     <form id="form1" runat="server">

@@ -408,4 +408,25 @@ Partial Class Radiology_RadiologyAppointmentList
 
         End Try
     End Function
+    ''' <summary>
+    ''' Marks the booking arrived with the next token of its day: "S" done, "F" failed, "E" without a
+    ''' signed-in session.
+    ''' </summary>
+    <WebMethod()>
+    Public Shared Function MarkArrival(ByVal BkSlno As String) As String
+        Try
+            If IsNothing(Web.HttpContext.Current.Session("UserCode")) Then
+                Return "E"
+            End If
+            Dim obj As New Cylaza.Mediware.CAS.Core.RadiologyDTO
+            obj.BK_SlNo = Val(BkSlno)
+            If New RadiologyBLL().MarkArrival(obj) = True Then
+                Return "S"
+            Else
+                Return "F"
+            End If
+        Catch ex As Exception
+            Return "F"
+        End Try
+    End Function
 End Class

@@ -10,10 +10,9 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class radiology_radiologyappointmentlist_aspx
         Inherits Global.Radiology_RadiologyAppointmentList
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
-
-        Private Shared __stringResource As Object
 
         Private Shared __fileDependencies As Object
 
@@ -22,7 +21,6 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/Radiology/RadiologyAppointmentList.aspx"
             If Not radiology_radiologyappointmentlist_aspx.__initialized Then
-                radiology_radiologyappointmentlist_aspx.__stringResource = Me.ReadStringResource()
                 Dim dependencies(1) As String
                 dependencies(0) = "~/Radiology/RadiologyAppointmentList.aspx"
                 dependencies(1) = "~/Radiology/RadiologyAppointmentList.aspx.vb"
@@ -139,7 +137,7 @@ Namespace ASP
             parser.AddParsedSubObject(blueStyle)
             Dim formsStyle As HtmlLink = Me.__BuildControl__control11()
             parser.AddParsedSubObject(formsStyle)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 12982, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <script type=""text/javascript"" src=""RadiologyAppointmentList.js""></script>" & vbCrLf))
             Return ctrl
         End Function
 
@@ -215,7 +213,44 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control14(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12982, 2307, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                <table border=""0"" cellpadding=""0"" cellspacing=""0"" style=""margin-top: 3px; background: #ffffff;""" &
+                vbCrLf & "                                    class=""ContentTable3-Linematrix"" width=""100%"">" &
+                vbCrLf & "                                    <thead>" &
+                vbCrLf & "                                        <tr>" &
+                vbCrLf & "                                            <th style=""width: 3%;"">" &
+                vbCrLf & "                                                SNo" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 5%;"">" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                PT.NO" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Patient Name" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Mobile" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 25%;"">" &
+                vbCrLf & "                                                Procedure" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Machines" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 12%;"">" &
+                vbCrLf & "                                                Radiologist" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Time" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            " &
+                vbCrLf & "                                            <th style=""width: 5%;"">" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 5%;"">" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                        </tr>" &
+                vbCrLf & "                                    </thead>" &
+                vbCrLf & "                            "))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -417,7 +452,38 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control25(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15289, 2075, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                <table border=""0"" cellpadding=""0"" cellspacing=""0"" style=""margin-top: 3px; background: #ffffff;""" &
+                vbCrLf & "                                    class=""ContentTable3-Linematrix"" width=""100%"">" &
+                vbCrLf & "                                    <thead>" &
+                vbCrLf & "                                        <tr>" &
+                vbCrLf & "                                            <th style=""width: 5%;"">" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th th style=""width: 5%;"">" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                PT.NO" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Patient Name" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Mobile" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 20%"">" &
+                vbCrLf & "                                                Procedure" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Machines" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Radiologist" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 10%;"">" &
+                vbCrLf & "                                                Time" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            <th style=""width: 7%;"">" &
+                vbCrLf & "                                            </th>" &
+                vbCrLf & "                                            "))
             Dim headButtonCell As HtmlTableCell = Me.__BuildControl__control26()
             parser.AddParsedSubObject(headButtonCell)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            <th style=""width: 5%;"">" & vbCrLf & "                                            </th>" & vbCrLf & "                                        </tr>" & vbCrLf & "                                    </thead>" & vbCrLf & "                            "))
@@ -565,7 +631,7 @@ Namespace ASP
             CType(ctrl, IAttributeAccessor).SetAttribute("title", "Unmark Arrived")
             CType(ctrl, IAttributeAccessor).SetAttribute("onclick", "UnMarkArrival(this);")
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17364, 261, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            X"))
             AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control35
             Return ctrl
         End Function
@@ -600,7 +666,7 @@ Namespace ASP
             CType(ctrl, IAttributeAccessor).SetAttribute("title", "Call Patient")
             CType(ctrl, IAttributeAccessor).SetAttribute("onclick", "CallPatient(this);")
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17625, 259, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            Call"))
             Return ctrl
         End Function
 
@@ -751,22 +817,35 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control13(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17884, 436, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <div id=""ResultScreen"" style=""margin-left: 3px"">" & vbCrLf & "                <div style=""padding: 2px; height: 30px; width: 60%; float: left; display: none;"">" & vbCrLf & "                        "))
             Dim machineList As DropDownList = Me.__BuildControlcmbMachine()
             parser.AddParsedSubObject(machineList)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        Radiologist" & vbCrLf & "                        "))
             Dim radiologistList As DropDownList = Me.__BuildControlcmbRadiologist()
             parser.AddParsedSubObject(radiologistList)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18320, 480, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
             Dim showDateButton As HtmlInputButton = Me.__BuildControlbtnShowDate()
             parser.AddParsedSubObject(showDateButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        <img class=""NewButton"" id=""btnNextDate"" title=""Next"" src=""../img/Right.png"" style=""vertical-align: bottom;"">" & vbCrLf & "                        "))
             Dim selectedDate As HtmlInputHidden = Me.__BuildControltxtSelectedDate()
             parser.AddParsedSubObject(selectedDate)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18800, 510, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" &
+                vbCrLf & "                <div style=""float: left; width: 49%"">" &
+                vbCrLf & "                    <div class=""PanelCaption"">" &
+                vbCrLf & "                        Waiting" &
+                vbCrLf & "                    </div>" &
+                vbCrLf & "                    <div style=""height: 350px; overflow-y: scroll; border: 1px solid blue"">" &
+                vbCrLf & "                        "))
             Dim waitingList As Repeater = Me.__BuildControlrptWaitingList()
             parser.AddParsedSubObject(waitingList)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19310, 499, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" &
+                vbCrLf & "                </div>" &
+                vbCrLf & "                <div style=""float: left; width: 49%"">" &
+                vbCrLf & "                    <div class=""PanelCaption"">" &
+                vbCrLf & "                        Arrived" &
+                vbCrLf & "                    </div>" &
+                vbCrLf & "                    <div style=""height: 350px; overflow-y: scroll; border: 1px solid blue"">" &
+                vbCrLf & "                        "))
             Dim arrivedList As Repeater = Me.__BuildControlrptArrived()
             parser.AddParsedSubObject(arrivedList)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" & vbCrLf & "                </div>" & vbCrLf & "                "))
@@ -796,7 +875,6 @@ Namespace ASP
             Me.UpdParameter = ctrl
             ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control13))
             ctrl.ID = "UpdParameter"
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "margin-top: 0px!important;")
             Return ctrl
         End Function
 
@@ -812,7 +890,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    " & vbCrLf & "    "))
             Dim loadMessage As UpdateProgress = Me.__BuildControldivLoadMessage()
             parser.AddParsedSubObject(loadMessage)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19809, 356, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    " & vbCrLf & "    "))
             Dim parameterPanel As UpdatePanel = Me.__BuildControlUpdParameter()
             parser.AddParsedSubObject(parameterPanel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
@@ -835,7 +913,6 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Protected Overrides Sub FrameworkInitialize()
             MyBase.FrameworkInitialize()
-            Me.SetStringResourcePointer(radiology_radiologyappointmentlist_aspx.__stringResource, 0)
             Me.__BuildControlTree(Me)
             Me.AddWrappedFileDependencies(radiology_radiologyappointmentlist_aspx.__fileDependencies)
             Me.Request.ValidateInput()

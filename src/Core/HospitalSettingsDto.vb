@@ -1,0 +1,7 @@
+Namespace Cylaza.Mediware.CAS.Core
+
+    Public Class HospitalSettingsDto
+        Public Property WebImagePath As String
+    End Class
+
+End Namespace
