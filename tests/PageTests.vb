@@ -26,6 +26,7 @@ Public Class PageTests
              INSERT INTO BOOKING (BK_SLNO,HO_CODE,PT_NO,EQ_CODE,DO_CODE,PDC_DESC,BOOK_FRMTIME,BOOK_STATUS,BOOK_CANCEL,BilledStatus,EMERGENCY_MARK,Rbc_Priority,RDN_TOKEN) VALUES
                (1,'H1','P1','CT1','D1','CT Head','" & d & " 09:30:00','W','N','Y','N','H',NULL),
                (2,'H1','P2','MR1','D2','MRI Knee','" & d & " 10:00:00','W','N','N','N','N',NULL),
+               (8,'H1','P2','MR1',NULL,'MRI Hip','" & d & " 10:30:00','W','N','N','N','N',NULL),
                (3,'H1','P3','CT1','D2','CT Chest','" & d & " 08:15:00','A','N','Y','Y','N',1),
                (4,'H1','P4','MR1','D1','MRI Brain','" & d & " 08:45:00','C','N','Y','N','N',2),
                (5,'H1','P5','CT1','D1','CT Neck','" & d & " 11:00:00','W','Y','N','N','N',NULL),
@@ -96,7 +97,8 @@ Public Class PageTests
         Assert.Matches("(?s)P1\s*</td>\s*<td[^>]*>\s*<img src='/photos/PatientPhoto/p1.jpg'[^>]*>\s*Anu.*?9000000001.*?CT Head.*?CT Scanner\s*</td>\s*<td[^>]*>\s*Dr Rao\s*</td>\s*<td[^>]*>\s*09:30\s*</td>\s*<td[^>]*>\s*<img src='../img/Billed.png'", waitingList)
         Assert.Matches("<img src='../img/nophoto.png'[^>]*>\s*Babu", waitingList)
         Assert.Equal(2, Count(waitingList, "Priority03.png|Billed.png"))
-        Assert.Equal(2, Count(waitingList, "btnArrive"))
+        Assert.Equal(2, Count(waitingList, "Babu"))
+        Assert.Equal(3, Count(waitingList, "btnArrive"))
         Assert.DoesNotContain("Esha", waitingList)
         Assert.DoesNotContain("Chitra", waitingList)
 

@@ -27,7 +27,9 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
             Using connection As SqliteConnection = Open()
                 Dim table As New DataTable
-                table.Load(NewCommand(connection, sql, values).ExecuteReader())
+                Using adapter As New SqliteDataAdapter(NewCommand(connection, sql, values))
+                    adapter.Fill(table)
+                End Using
                 Return table
             End Using
         End Function
