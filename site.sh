@@ -8,7 +8,6 @@ set -eu
 cd "$(dirname "$0")"
 SITE=${SITE:-$PWD/site}
 PORT=${PORT:-8080}
-export MONO_IOMAP=all
 
 stop() {
     for pid in "$SITE/nginx.pid" "$SITE/mono.pid"; do

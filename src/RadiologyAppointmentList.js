@@ -1,6 +1,6 @@
 // The appointment list's own script: arrival, call, messages and the date controls.
 
-var Answers = { S: 'Done', NO: 'No room is set for this machine', E: 'Session expired, please sign in again', F: 'Failed' };
+var Answers = { NO: 'No room is set for this machine', E: 'Session expired, please sign in again', F: 'Failed' };
 
 function ShowError(title, message) {
     $('<div></div>').text(message).dialog({
