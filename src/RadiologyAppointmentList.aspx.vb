@@ -321,8 +321,8 @@ Partial Class Radiology_RadiologyAppointmentList
             End If
             CallPatientVisibility()
         Catch ex As Exception
-            ' Failures are only logged; the user sees no message.
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('" & "Error" & "','" & "Unable To Update Data " & "');", False)
 
         End Try
     End Sub

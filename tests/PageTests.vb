@@ -160,11 +160,19 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub UnmarkArrivalOfABookingNotArrivedSendsTheError()
+    Public Sub UnmarkArrivalOfABookingNotArrivedOrOnAFailingDatabaseSendsTheError()
         Dim client As HttpClient = SignIn()
         Dim page As String = PostBack(client, GetPage(client, Today), "btnunmarkArrival", "hidMbkslno", "4")
         Assert.Contains("ShowError('Error','Unable To Update Data ');", page)
         Assert.Equal("C", Sql("SELECT BOOK_STATUS FROM BOOKING WHERE BK_SLNO = 4"))
+        ' A failing database shows the same message.
+        Sql("CREATE TRIGGER FAIL_UPDATE BEFORE UPDATE ON BOOKING BEGIN SELECT RAISE(ABORT, 'disk I/O error'); END;")
+        Try
+            page = PostBack(client, GetPage(client, Today), "btnunmarkArrival", "hidMbkslno", "3")
+            Assert.Contains("ShowError('Error','Unable To Update Data ');", page)
+        Finally
+            Sql("DROP TRIGGER FAIL_UPDATE")
+        End Try
     End Sub
 
     <Fact>
