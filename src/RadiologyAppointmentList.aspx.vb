@@ -53,7 +53,7 @@ Partial Class Radiology_RadiologyAppointmentList
 
         Dim objBLL As New Cylaza.Mediware.CAS.Domain.RadiologyBLL
         Dim objDTO As New Cylaza.Mediware.CAS.Core.RadiologyParameterDTO
-        objDTO = objBLL.GetRadiologyParaMeterSettings(Session("HoCode"), Session("OutletCode"))
+        objDTO = objBLL.GetRadiologyParameterSettings(Session("HoCode"), Session("OutletCode"))
         If IsNothing(objDTO) = False Then
             hidcallpatient.Value = objDTO.CallMode
 
@@ -67,7 +67,7 @@ Partial Class Radiology_RadiologyAppointmentList
     Private Sub CallPatientVisibility()
         Dim objBLL As New Cylaza.Mediware.CAS.Domain.RadiologyBLL
         Dim objDTO As New Cylaza.Mediware.CAS.Core.RadiologyParameterDTO
-        objDTO = objBLL.GetRadiologyParaMeterSettings(Session("HoCode"), Session("OutletCode"))
+        objDTO = objBLL.GetRadiologyParameterSettings(Session("HoCode"), Session("OutletCode"))
         If IsNothing(objDTO) = False Then
             If objDTO.CallPatient = "Y" Then
                 _genFun.RunScript(Me, "$('.Tdcallpatient').show();", True)

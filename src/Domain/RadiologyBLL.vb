@@ -23,7 +23,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' The settings of that hospital and outlet, or Nothing when they have none.
         ''' </summary>
-        Public Function GetRadiologyParaMeterSettings(ByVal HoCode As String, ByVal OutletCode As String) As RadiologyParameterDTO
+        Public Function GetRadiologyParameterSettings(ByVal HoCode As String, ByVal OutletCode As String) As RadiologyParameterDTO
             Dim dtTable As DataTable = Db.Query("SELECT CALL_MODE, CALL_PATIENT FROM RADIOLOGY_PARAMETER WHERE HO_CODE = @p0 AND OUTLET_CODE = @p1", HoCode, OutletCode)
             If dtTable.Rows.Count = 0 Then Return Nothing
             Return New RadiologyParameterDTO With {.CallMode = Convert.ToString(dtTable.Rows(0)("CALL_MODE")), .CallPatient = Convert.ToString(dtTable.Rows(0)("CALL_PATIENT"))}
