@@ -79,10 +79,10 @@ Partial Class Radiology_RadiologyAppointmentList
     Private Sub LoadMachines()
 
         Dim objBLL As New CssdBLL
-        Dim dtLab As New DataTable
+        Dim dtMachines As New DataTable
 
-        dtLab = objBLL.GetMachines("R", "")
-        cmbMachine.DataSource = dtLab
+        dtMachines = objBLL.GetMachines("R", "")
+        cmbMachine.DataSource = dtMachines
         cmbMachine.DataTextField = "EQ_NAME"
         cmbMachine.DataValueField = "EQ_CODE"
         cmbMachine.DataBind()
